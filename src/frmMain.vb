@@ -167,7 +167,7 @@ Public Class frmMain
     Public Function String_Digits(ByVal str As String) As Integer
         Dim buf As String = ""
 
-        For Each chr In str
+        For Each chr As Char In str
             If Char.IsDigit(chr) Then
                 buf += chr
             End If
