@@ -88,7 +88,7 @@ Public Class frmMain
             WordCheck(txtInputBox.Text(1), lstWordBox2.SelectedIndex)) And
             ((txtInputBox.Text.Length = 2) OrElse
             (txtInputBox.Text.Length = 3 AndAlso WordCheck(txtInputBox.Text(2), (lstWordBox3.SelectedIndex - 1)))) Then
-                browser.Navigate(New Uri("http://stdweb2.korean.go.kr/search/List_dic.jsp?PageRow=10&Table=words%7Cword&Gubun=0&SearchPart=Simple&SearchText=" & Uri.EscapeDataString(txtInputBox.Text)))
+                browser.Navigate(New Uri(My.Settings.DictionaryUrl & Uri.EscapeDataString(txtInputBox.Text)))
                 lblState.Text = "상태: 단어 확인 중..."
 
                 ' This also stops timTimer, so the clock pauses during the lookup. It keeps

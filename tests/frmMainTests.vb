@@ -87,6 +87,39 @@ Public Class frmMainTests
         Assert.Equal("상태: 단어 선택 중...", form.lblState.Text)
     End Sub
 
+    <Fact>
+    Public Sub EnterWord_LooksWordUpInDictionary()
+        Dim wordList = IO.Path.GetTempFileName()
+        IO.File.WriteAllLines(wordList, {"1", "가게/1".Normalize(Text.NormalizationForm.FormD)})
+        Dim site = DictionarySite.Server.Start("http://127.0.0.1:8417/", wordList)
+        Global.HunMinJeongEum.My.MySettings.Default("DictionaryUrl") = "http://127.0.0.1:8417/search/List_dic.jsp?SearchText="
+        Try
+            form.btnStart.PerformClick()
+            Enter("가게")
+            Assert.Equal({"가게"}, form.lstInputWord.Items.Cast(Of String)())
+            Assert.Equal("스코어: 1", form.lblScore.Text)
+            Assert.Equal("남은 시간: 15", form.lblTimer.Text)
+            Assert.Equal("상태: 단어를 입력해주세요.", form.lblState.Text)
+            Enter("가가")
+            Assert.Equal("잘못된 단어입니다.", form.lblState.Text)
+            Enter("가게")
+            Assert.Equal("상태: 중복된 단어입니다.", form.lblState.Text)
+            Enter("나비")
+            Assert.Equal("상태: 문자 구성을 확인하세요.", form.lblState.Text)
+            Assert.Equal("스코어: 1", form.lblScore.Text)
+        Finally
+            site.Stop()
+            IO.File.Delete(wordList)
+        End Try
+    End Sub
+
+    Private Sub Enter(word As String)
+        form.txtInputBox.Text = word
+        form.InputWord()
+        Assert.True(Pump(Function() form.txtInputBox.Enabled, 10))
+        Assert.Equal("", form.txtInputBox.Text)
+    End Sub
+
     <Theory>
     <InlineData("가"c, 0, True)>
     <InlineData("하"c, 13, True)>

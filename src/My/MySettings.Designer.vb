@@ -38,6 +38,15 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://stdweb2.korean.go.kr/search/List_dic.jsp?PageRow=10&Table=words%7Cword&Gubun=0&SearchPart=Simple&SearchText=")>  _
+        Public ReadOnly Property DictionaryUrl() As String
+            Get
+                Return CType(Me("DictionaryUrl"),String)
+            End Get
+        End Property
     End Class
     
     <Global.Microsoft.VisualBasic.HideModuleNameAttribute(),  _
