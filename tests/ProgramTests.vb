@@ -23,7 +23,7 @@ Public Class ProgramTests
     End Sub
 
     Private Shared Function Run(command As String, arguments As String) As String
-        Dim info As New ProcessStartInfo(command, arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True}
+        Dim info As New ProcessStartInfo(command, arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True}
         Using p = Process.Start(info)
             Dim output = p.StandardOutput.ReadToEnd()
             p.WaitForExit()
