@@ -71,7 +71,9 @@ Public Class frmMainTests
         Dim closer As New Timer With {.Interval = 100}
         AddHandler closer.Tick, Sub()
                                     box = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f IsNot form)
-                                    If box IsNot Nothing Then box.Close()
+                                    If box Is Nothing Then Return
+                                    closer.Stop()
+                                    box.Close()
                                 End Sub
         closer.Start()
         form.btnStart.PerformClick()
