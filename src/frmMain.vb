@@ -152,6 +152,13 @@ Public Class frmMain
                 Exit Sub
             End If
         Next
+
+        ' No result cell: the lookup failed, so the controls come back with the word kept to send again.
+        lblState.Text = "상태: 단어를 확인하지 못했습니다."
+        For Each temp In ingame
+            temp.Enabled = True
+        Next
+        txtInputBox.Focus()
     End Sub
 
     Private Sub timTimer_Tick(sender As Object, e As EventArgs) Handles timTimer.Tick

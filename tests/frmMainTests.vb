@@ -109,6 +109,14 @@ Public Class frmMainTests
             Enter("나비")
             Assert.Equal("상태: 문자 구성을 확인하세요.", form.lblState.Text)
             Assert.Equal("스코어: 1", form.lblScore.Text)
+            ' A page without the result cell gives the controls and the clock back, the word kept.
+            Global.HunMinJeongEum.My.MySettings.Default("DictionaryUrl") = "http://127.0.0.1:8417/missing?SearchText="
+            form.txtInputBox.Text = "가구"
+            form.InputWord()
+            Assert.True(Pump(Function() form.txtInputBox.Enabled And form.timTimer.Enabled, 10))
+            Assert.Equal("상태: 단어를 확인하지 못했습니다.", form.lblState.Text)
+            Assert.Equal("가구", form.txtInputBox.Text)
+            Assert.Equal("스코어: 1", form.lblScore.Text)
         Finally
             site.Stop()
             IO.File.Delete(wordList)
