@@ -105,11 +105,11 @@ Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' Maps a list index over the 14 basic consonants to the Unicode initial-consonant index (0–18)
-    ''' by skipping the five doubled initials. For example, list index 2 (ㄷ) becomes 3, and 13 (ㅎ)
-    ''' becomes 18.
+    ''' Tells whether the syllable begins with the consonant at the list index. The index over the
+    ''' 14 basic consonants is mapped to the Unicode initial-consonant index (0–18) by skipping the
+    ''' five doubled initials. For example, list index 2 (ㄷ) becomes 3, and 13 (ㅎ) becomes 18.
     ''' </summary>
-    Function WordCheck(ByVal word As Char, ByVal index As Integer) As Boolean
+    Function WordCheck(ByVal syllable As Char, ByVal index As Integer) As Boolean
         If index >= 1 Then index += 1
         If index >= 4 Then index += 1
         If index >= 8 Then index += 1
@@ -118,7 +118,7 @@ Public Class frmMain
 
         ' Precomposed syllables are AC00 + (initial × 21 + medial) × 28 + final, so the two
         ' divisions leave the initial index.
-        If ((AscW(word) - &HAC00) \ 28) \ 21 = index Then
+        If ((AscW(syllable) - &HAC00) \ 28) \ 21 = index Then
             Return True
         End If
 

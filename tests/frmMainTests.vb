@@ -134,8 +134,8 @@ Public Class frmMainTests
     <InlineData("가"c, 0, True)>
     <InlineData("하"c, 13, True)>
     <InlineData("까"c, 1, False)>
-    Public Sub WordCheck_MatchesListConsonantToInitial(word As Char, index As Integer, expected As Boolean)
-        Assert.Equal(expected, form.WordCheck(word, index))
+    Public Sub WordCheck_MatchesListConsonantToInitial(syllable As Char, index As Integer, expected As Boolean)
+        Assert.Equal(expected, form.WordCheck(syllable, index))
     End Sub
 
     <Fact>
