@@ -93,8 +93,8 @@ Public Class frmMain
 
                 ' This also stops timTimer, so the clock pauses during the lookup. It keeps
                 ' txtInputBox unchanged, because Result reads it again.
-                For Each temp In ingame
-                    temp.Enabled = False
+                For Each obj As Object In ingame
+                    obj.Enabled = False
                 Next
                 Exit Sub
             End If
@@ -142,8 +142,8 @@ Public Class frmMain
                     lblState.Text = "잘못된 단어입니다."
                 End If
 
-                For Each temp In ingame
-                    temp.Enabled = True
+                For Each obj As Object In ingame
+                    obj.Enabled = True
                 Next
 
                 txtInputBox.Text = ""
@@ -155,8 +155,8 @@ Public Class frmMain
 
         ' No result cell: the lookup failed, so the controls come back with the word kept to send again.
         lblState.Text = "상태: 단어를 확인하지 못했습니다."
-        For Each temp In ingame
-            temp.Enabled = True
+        For Each obj As Object In ingame
+            obj.Enabled = True
         Next
         txtInputBox.Focus()
     End Sub
